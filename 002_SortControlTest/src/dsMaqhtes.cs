@@ -478,7 +478,7 @@ namespace SortControl_Test
                 // position, so the auto-increment column assigns the next number instead of taking
                 // a caller value. Adding, removing or reordering a column in InitClass means
                 // editing this array in step.
-                object[] columnValuesArray = new object[] {
+                rowΜΑΘΗΤΕΣRow.ItemArray = new object[] {
                         ΑΡΙΘΜΟΣ,
                         ΔΙΕΚΟΨΕ,
                         ΕΠΩΝΥΜΟ,
@@ -491,7 +491,6 @@ namespace SortControl_Test
                         ΤΗΛΕΦΩΝΟ,
                         ΤΚ,
                         ΧΡΕΟΣ};
-                rowΜΑΘΗΤΕΣRow.ItemArray = columnValuesArray;
                 this.Rows.Add(rowΜΑΘΗΤΕΣRow);
                 return rowΜΑΘΗΤΕΣRow;
             }
@@ -710,8 +709,7 @@ namespace SortControl_Test
                         // Records the error in the Visual Basic runtime's error state before
                         // rethrowing as a typing exception with the original as inner exception.
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -733,8 +731,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -754,8 +751,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -776,8 +772,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -811,8 +806,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -832,8 +826,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -853,8 +846,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -874,8 +866,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -895,8 +886,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -916,8 +906,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
@@ -939,8 +928,7 @@ namespace SortControl_Test
                     catch (InvalidCastException e)
                     {
                         ProjectData.SetProjectError(e);
-                        InvalidCastException e2 = (InvalidCastException)e;
-                        throw new StrongTypingException("Cannot get value because it is DBNull.", e2);
+                        throw new StrongTypingException("Cannot get value because it is DBNull.", e);
                     }
                 }
                 set
