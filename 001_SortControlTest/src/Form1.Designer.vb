@@ -22,14 +22,14 @@ Partial Public Class Form1
     Friend WithEvents SortControl1 As SortControl.SortControl
     Friend WithEvents btnSetVisibleID As System.Windows.Forms.Button
     Friend WithEvents btnFillByCode As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnChangeCaption As System.Windows.Forms.Button
     Friend WithEvents btnResetSort As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Form1))
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.SortControl1 = New SortControl.SortControl
         Me.btnFillByCode = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.btnChangeCaption = New System.Windows.Forms.Button
         Me.btnCreateSorting = New System.Windows.Forms.Button
         Me.btnResetSort = New System.Windows.Forms.Button
         Me.btnSetVisibleID = New System.Windows.Forms.Button
@@ -76,13 +76,13 @@ Partial Public Class Form1
         Me.btnFillByCode.TabIndex = 1
         Me.btnFillByCode.Text = "Αυτόματη διαμόρφωση μέσω κώδικα"
         '
-        'Button2
+        'btnChangeCaption
         '
-        Me.Button2.Location = New System.Drawing.Point(16, 296)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(160, 32)
-        Me.Button2.TabIndex = 3
-        Me.Button2.Text = "Άλλαξε το caption ΕΠΩΝΥΜΟ σε SURNAME"
+        Me.btnChangeCaption.Location = New System.Drawing.Point(16, 296)
+        Me.btnChangeCaption.Name = "btnChangeCaption"
+        Me.btnChangeCaption.Size = New System.Drawing.Size(160, 32)
+        Me.btnChangeCaption.TabIndex = 3
+        Me.btnChangeCaption.Text = "Άλλαξε το caption ΕΠΩΝΥΜΟ σε SURNAME"
         '
         'btnCreateSorting
         '
@@ -112,7 +112,7 @@ Partial Public Class Form1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(344, 421)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSetVisibleID, Me.btnResetSort, Me.btnCreateSorting, Me.Button2, Me.btnFillByCode, Me.Panel1})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSetVisibleID, Me.btnResetSort, Me.btnCreateSorting, Me.btnChangeCaption, Me.btnFillByCode, Me.Panel1})
         Me.Name = "Form1"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "SortControl Ver 1.5 Test"

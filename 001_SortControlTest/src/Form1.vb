@@ -91,7 +91,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ChangeCaption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub ChangeCaption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeCaption.Click
         'There are times that we want to change the caption of a field.
         SortControl1.SetCaption("ΕΠΩΝΥΜΟ", "SURNAME")
     End Sub

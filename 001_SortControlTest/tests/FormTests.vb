@@ -38,7 +38,7 @@ Public Class FormTests
         Assert.Equal("ΕΠΩΝΥΜΟ DESC, ΟΝΟΜΑ ASC", frm.SortControl1.SortString)
         Assert.Equal("ΕΠΩΝΥΜΟ", Shown("cboField1"))
 
-        frm.Button2.PerformClick()
+        frm.btnChangeCaption.PerformClick()
         Assert.Equal("SURNAME", Shown("cboField1"))
         frm.SortControl1.CreateSortStringAndCollection()
         Assert.Equal("ΕΠΩΝΥΜΟ DESC, ΟΝΟΜΑ ASC", frm.SortControl1.SortString)
